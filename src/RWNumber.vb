@@ -227,7 +227,6 @@ Public Class RWNumber
 
     'RWProperty XPropValueプロパティに渡す属性 
     Private Sub setDialogProperty(ByVal value As RWProperty)
-        Dim ovalue As String = Me.m_Text
         Dim strValue As String = ""
         Try
             m_PropValue = value 'RWProperty値を渡す"
@@ -261,9 +260,7 @@ Public Class RWNumber
                 Me.MaxValue = Me.m_PropValue.C01_MaxValue
             End If
             ' Value is applied last, since the setters above clear the text.
-            If strValue <> ovalue Then
-                Me.Value = strValue
-            End If
+            Me.Value = strValue
         Catch ex As Exception
 
 

@@ -71,6 +71,10 @@ Imports System.Drawing
     End Property
 
     ''  PropEditorWindow 窗体退出时的代码
+    Public Enum geDialogResult As Integer
+        gnOK = 1
+        gnCancel = 2
+    End Enum
     Protected m_DialogResult As Int32
     ''' <summary>
     ''' A plain Int32, not the Windows Forms DialogResult enum. It holds whatever the editor window

@@ -818,7 +818,6 @@ Partial Class RWPropertyForm
         Me.XKeys.Text = "ｷｰ定義"
         Me.XKeys.UseVisualStyleBackColor = True
         'cmdEnter
-        Me.cmdEnter.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.cmdEnter.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmdEnter.Image = CType(resources.GetObject("cmdEnter.Image"), System.Drawing.Image)
         Me.cmdEnter.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft

@@ -41,8 +41,8 @@ Friend Class RWPropertyForm
     ''' </summary>
     Private mImeModeArr() As ImeMode
     ''' <summary>
-    ''' While True, FormClosing cancels the close. cmdEnter carries DialogResult.OK, so clicking it
-    ''' closes a modal form even when validation fails.
+    ''' While True, FormClosing cancels the close. cmdEnter sets DialogResult.OK only after getValue
+    ''' succeeded, so a failed validation leaves the form open.
     ''' </summary>
     Private mIsError As Boolean
 
@@ -65,9 +65,9 @@ Friend Class RWPropertyForm
         Try
             ' Reset first so an earlier failed attempt does not block this close.
             mIsError = False
-            ' On failure the form stays open only because getValue sets mIsError.
+            ' On failure the form stays open; on success OK closes the modal form.
             If Not getValue() Then Exit Sub
-            Me.Close()
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
         End Try
     End Sub
@@ -79,7 +79,7 @@ Friend Class RWPropertyForm
     End Sub
 
     Private Sub XCOM025S01_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Blocks the close started by cmdEnter's DialogResult after a validation error.
+        ' Blocks a close while the last validation failed.
         If mIsError Then
             e.Cancel = True
             Exit Sub
@@ -121,6 +121,9 @@ Friend Class RWPropertyForm
                 Next
                 Me.TabControl.TabPages.RemoveByKey(RWPropertyForm.cstNumTab & 4)
             ElseIf m_Value.CntlType = RWProperty.geCntlType.glText Then
+                ' The type's first page is selected before the pages ahead of it go, since Mono
+                ' shows no page when the selected one is removed.
+                Me.TabControl.SelectedTab = Me.TabControl.TabPages(RWPropertyForm.cstTextTab & 1)
                 For ctromitLoop = 1 To 4
                     Me.TabControl.TabPages.RemoveByKey(RWPropertyForm.cstNumTab & ctromitLoop)
                 Next
@@ -129,6 +132,7 @@ Friend Class RWPropertyForm
                 Next
                 Me.TabControl.TabPages.RemoveByKey(RWPropertyForm.cstTextTab & 4)
             ElseIf m_Value.CntlType = RWProperty.geCntlType.glMask Then
+                Me.TabControl.SelectedTab = Me.TabControl.TabPages(RWPropertyForm.cstMaskTab & 1)
                 For ctromitLoop = 1 To 4
                     Me.TabControl.TabPages.RemoveByKey(RWPropertyForm.cstNumTab & ctromitLoop)
                 Next

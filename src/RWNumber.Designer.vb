@@ -11,7 +11,7 @@ Partial Class RWNumber
         End Try
     End Sub
 
-    Protected Overridable Overloads Sub Dispose(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If mbDisposed = False Then
             If m_ContextMenu IsNot Nothing Then
                 m_ContextMenu.Dispose()
@@ -23,6 +23,7 @@ Partial Class RWNumber
             End If
 
             mbDisposed = True
+            MyBase.Dispose(disposing)
         End If
     End Sub
 

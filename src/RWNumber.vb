@@ -118,6 +118,8 @@ Public Class RWNumber
         Dim AddContextSep1 As ToolStripSeparator = New ToolStripSeparator
         Dim AddContextSep2 As ToolStripSeparator = New ToolStripSeparator
         Me.ContextMenuStrip = Me.m_ContextMenu
+        ' Mono's TextBox has a ContextMenu of its own, which it would show ahead of this one.
+        Me.ContextMenu = Nothing
         With Me.m_ContextMenu.Items
             .Clear()
             .Add(m_CONSTsCut)
@@ -214,7 +216,7 @@ Public Class RWNumber
                     Catch
                         Me.m_nValue = 0
                         Me.m_Text = ""
-                        Exit Property
+                        Me.m_objPutValue = Nothing
                     End Try
                 End If
                 Call ShowText()
@@ -573,7 +575,7 @@ Public Class RWNumber
         End Try
     End Sub
 
-    Protected Shadows Sub OnMouseEnter(ByVal e As System.Windows.Forms.MouseEventArgs)
+    Protected Overrides Sub OnMouseEnter(ByVal e As System.EventArgs)
         MyBase.OnMouseEnter(e)
         Try
             If Me.Focused = False And Me.SelectionLength = 0 Then
@@ -586,7 +588,7 @@ Public Class RWNumber
         End Try
     End Sub
 
-    Protected Shadows Sub OnMouseLeave(ByVal e As System.Windows.Forms.MouseEventArgs)
+    Protected Overrides Sub OnMouseLeave(ByVal e As System.EventArgs)
         MyBase.OnMouseLeave(e)
         Try
             If Me.m_IsHighlightText Then
@@ -1079,6 +1081,7 @@ Public Class RWNumber
             '数値範囲内でない場合"
             If Me.IsValidateError(dValue) Then
                 Me.EditText = ""
+                Me.m_objPutValue = Nothing
                 If Not Me.m_objPutValue Is Nothing Then
                     MyBase.Text = Me.m_Text
                 Else
@@ -1223,11 +1226,12 @@ Public Class RWNumber
                 Exit Function
             End If
             ' The minus is taken off and the caret index shifted by one, so positions count digits
-            ' only. The minus is put back before validation.
+            ' only; a caret before the minus counts as before the first digit. The minus is put
+            ' back before validation.
             If InStr(strInputText, Me.m_CONSTsMinusSign) > 0 Then
                 bIsMinus = True
                 strInputText = Replace(strInputText, Me.m_CONSTsMinusSign, "")
-                nOldSelPosition = nOldSelPosition - 1
+                nOldSelPosition = Math.Max(nOldSelPosition - 1, 0)
             End If
             ' At the end of the text, a digit is appended only while the text is shorter than
             ' Format. Inside the text, the digit overwrites the character at the caret when the
@@ -1612,7 +1616,8 @@ Public Class RWNumber
 
     Private Sub mContextMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles m_ContextMenu.Opening
         Dim iData As IDataObject = Clipboard.GetDataObject()
-        Dim strPaste As String = iData.GetData(DataFormats.Text)
+        ' Under Mono an empty clipboard gives no data object.
+        Dim strPaste As String = iData?.GetData(DataFormats.Text)
         Dim i As Integer
         Try
             ' The menu is cancelled unless ShowContextMenu is True, which it is not by default.

@@ -1,6 +1,9 @@
 Imports System.ComponentModel
 Imports System.Drawing.Design
 
+' Windows Forms under Mono takes one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' RWNumber as Windows Forms reaches it: window messages through WndProc, keys through OnKeyDown.
 ''' </summary>

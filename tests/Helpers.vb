@@ -37,6 +37,15 @@ Friend Module UI
         Return frm
     End Function
 
+    ''' <summary>A shown RWNumber, beside a button, with the given Format and Value.</summary>
+    Public Function HostNumber(ByRef frm As Form, ByVal strFormat As String, ByVal strValue As String) As TestNumber
+        Dim rw As New TestNumber
+        frm = Host(New Button, rw)
+        rw.Format = strFormat
+        rw.Value = strValue
+        Return rw
+    End Function
+
     ''' <summary>
     ''' Runs show, which may open modal windows, and meanwhile each step in turn on the newest open
     ''' form. After 15 seconds any modal loop left open is ended, and the test fails.

@@ -6,10 +6,7 @@ Public Class RWNumberTests
 
     ''' <summary>A shown RWNumber with the given Format and Value, focused.</summary>
     Private Shared Function Focused(ByRef frm As Form, ByVal strFormat As String, ByVal strValue As String) As TestNumber
-        Dim rw As New TestNumber
-        frm = Host(New Button, rw)
-        rw.Format = strFormat
-        rw.Value = strValue
+        Dim rw As TestNumber = HostNumber(frm, strFormat, strValue)
         rw.Focus()
         Return rw
     End Function

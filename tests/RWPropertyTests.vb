@@ -1,10 +1,7 @@
 Public Class RWPropertyTests
+    ''' <summary>The example's RWNumber, never focused.</summary>
     Private Shared Function Example(ByRef frm As Form) As TestNumber
-        Dim rw As New TestNumber
-        frm = Host(rw)
-        rw.Format = "#,###.##"
-        rw.Value = "1234.5"
-        Return rw
+        Return HostNumber(frm, "#,###.##", "1234.5")
     End Function
 
     Private Shared Sub Click(ByVal dlg As Form, ByVal strName As String)

@@ -13,6 +13,7 @@ Partial Class RWNumber
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If mbDisposed = False Then
+            mbDisposed = True
             If m_ContextMenu IsNot Nothing Then
                 m_ContextMenu.Dispose()
                 m_ContextMenu = Nothing
@@ -22,7 +23,6 @@ Partial Class RWNumber
                 m_PropValue = Nothing
             End If
 
-            mbDisposed = True
             MyBase.Dispose(disposing)
         End If
     End Sub

@@ -25,6 +25,22 @@ Friend Class TestNumber
             Send(&H102, AscW(c))
         Next
     End Sub
+
+    ''' <summary>Runs the finalizer, as the GC does, with a menu that fails to release, as X11 does at exit.</summary>
+    Public Sub FinalizeWithFailingMenu()
+        m_ContextMenu = New FailingMenu
+        Me.Finalize()
+        GC.SuppressFinalize(Me)
+    End Sub
+
+    Private Class FailingMenu
+        Inherits ContextMenuStrip
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then Throw New ObjectDisposedException("Socket")
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
 End Class
 
 Friend Module UI

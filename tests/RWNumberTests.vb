@@ -251,4 +251,10 @@ Public Class RWNumberTests
             Assert.Empty(frm.Controls)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub FinalizeEndsQuietlyWhenTheMenuFailsToRelease()
+        Dim rw As New TestNumber
+        rw.FinalizeWithFailingMenu()
+    End Sub
 End Class

@@ -1082,11 +1082,7 @@ Public Class RWNumber
             If Me.IsValidateError(dValue) Then
                 Me.EditText = ""
                 Me.m_objPutValue = Nothing
-                If Not Me.m_objPutValue Is Nothing Then
-                    MyBase.Text = Me.m_Text
-                Else
-                    MyBase.Text = ""
-                End If
+                MyBase.Text = ""
             Else
                 '書式を取得マイナスは取り除いておく"
                 strFormatValue = dValue.ToString

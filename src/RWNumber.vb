@@ -745,6 +745,14 @@ Public Class RWNumber
                 End If
                 '小数点以下を入力する場合
                 If nDecPosition > 0 Then
+                    ' EditDecimalChar edits the box's own text at the caret, so the text without the
+                    ' selection goes into the box first, with the caret where the selection began and
+                    ' nothing selected, and the key replaces the selection.
+                    If MyBase.SelectionLength > 0 Then
+                        Me.EditText = Me.m_Text
+                        SelectionStart = nSelPosition
+                        MyBase.SelectionLength = 0
+                    End If
                     Call EditDecimalChar(CChar(strKeypressChar), nDecPosition)
 
                     '選択されている位置を入力した時の「+1」にする"
@@ -1452,6 +1460,10 @@ Public Class RWNumber
 
             If strFormat Is Nothing Or strFormat = "" Then
                 strFormatValue = CStr(nDecimal)
+            ElseIf Me.m_CustomFormat = "" Then
+                ' Without Format there are no counts to cut the digits to, so DisplayFormat is
+                ' applied to the whole value.
+                strFormatValue = Strings.Format(nDecimal, strFormat)
             Else
 
                 'まず数値に変換して、次に書式を適用したものを返す

@@ -41,8 +41,8 @@ Friend Class RWPropertyForm
     ''' </summary>
     Private mImeModeArr() As ImeMode
     ''' <summary>
-    ''' While True, FormClosing cancels the close. cmdEnter sets DialogResult.OK only after getValue
-    ''' succeeded, so a failed validation leaves the form open.
+    ''' While True, FormClosing cancels a close with OK. cmdEnter sets DialogResult.OK only after
+    ''' getValue succeeded, so a failed validation leaves the form open.
     ''' </summary>
     Private mIsError As Boolean
 
@@ -79,8 +79,9 @@ Friend Class RWPropertyForm
     End Sub
 
     Private Sub XCOM025S01_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Blocks a close while the last validation failed.
-        If mIsError Then
+        ' Blocks a close with OK while the last validation failed; the close box and Cancel still
+        ' close.
+        If mIsError AndAlso Me.DialogResult = System.Windows.Forms.DialogResult.OK Then
             e.Cancel = True
             Exit Sub
         End If

@@ -26,6 +26,10 @@ Public Class RWNumberTests
             Assert.Equal("-1,234.5", rw.Text)
             rw.Value = "12"
             Assert.Equal(rw.ForeColor, Shown(rw))
+            frm.Controls(0).Focus()
+            rw.Format = ""
+            rw.Value = "1234"
+            Assert.Equal("1,234.00", rw.Text)
         End Using
     End Sub
 
@@ -36,10 +40,13 @@ Public Class RWNumberTests
         Using frm
             rw.Type("12.345x")
             Assert.Equal("12.34", rw.Text)
+            rw.Select(1, 1)
+            rw.Type("5")
+            Assert.Equal("15.34", rw.Text)
             rw.Type("-")
-            Assert.Equal("-12.34", rw.Text)
+            Assert.Equal("-15.34", rw.Text)
             Assert.Equal(rw.NegativeColor, Shown(rw))
-            Assert.Equal("-12.34", rw.Value)
+            Assert.Equal("-15.34", rw.Value)
             rw.Format = "#,###"
             rw.MaxValue = 2000
             rw.Type("123")

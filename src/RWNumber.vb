@@ -67,7 +67,7 @@ Public Class RWNumber
     'ValueプロパティにセットしたObject
     Protected m_objPutValue As Object = Nothing
     ''' <summary>
-    ''' Only these characters are allowed in Format; FomatCheck rejects a format holding anything
+    ''' Only these characters are allowed in Format; FormatCheck rejects a format holding anything
     ''' else.
     ''' </summary>
     Protected m_TextMaskArr As String() = {m_CONSTsNumSymbol, m_CONSTsCurency, m_CONSTsDecimalPlace, m_CONSTsNumericMask, m_CONSTsMinusSign}
@@ -363,7 +363,7 @@ Public Class RWNumber
             Try
                 ' At design time, a format with any character other than # , . 0 - is refused with
                 ' a message; at run time it is stored anyway.
-                strValue = FomatCheck(Value)
+                strValue = FormatCheck(Value)
                 If Me.DesignMode = True Then
                     '入力書式にエラーがないかチェック"
                     If strValue = "" And Value IsNot Nothing And Value <> "" Then
@@ -451,7 +451,7 @@ Public Class RWNumber
             Return Me.m_DefaultValueColor
         End Get
         Set(ByVal Value As Color)
-            ' Kept apart from the base ForeColor, which changeTextColro and WndProc repaint for
+            ' Kept apart from the base ForeColor, which changeTextColor and WndProc repaint for
             ' negative and disabled states; this is the colour they restore.
             Me.m_DefaultValueColor = Value
             MyBase.ForeColor = Value
@@ -649,7 +649,7 @@ Public Class RWNumber
                 ' A lone "-" parses to zero, which a "#" format shows as "". The minus is kept on
                 ' screen and coloured as negative.
                 strFormatValue = Me.m_Text
-                Me.changeTextColro(strFormatValue)
+                Me.changeTextColor(strFormatValue)
             End If
 
 
@@ -799,7 +799,7 @@ Public Class RWNumber
                     End If
                     'マイナスが入力された場合は文字色を変更
                     If strKeypressChar = Me.m_CONSTsMinusSign Then
-                        Me.changeTextColro((Me.Text))
+                        Me.changeTextColor((Me.Text))
                     End If
                     nCurrentPosition = nCurrentPosition + 1 '選択位置を一つ右へ移動"
                     If nCurrentPosition > MyBase.TextLength Then
@@ -810,7 +810,7 @@ Public Class RWNumber
                     SelectionStart = nCurrentPosition  '選択を有効にする"
                 End If
 
-                Me.changeTextColro(Me.EditText) '文字色を変更"
+                Me.changeTextColor(Me.EditText) '文字色を変更"
                 ' The key is marked handled so the base TextBox never inserts the character; all
                 ' edits go through EditText.
                 e.Handled = True '基本メソッドのキープレス処理はキャンセル
@@ -949,7 +949,7 @@ Public Class RWNumber
     Protected Function DeleteText(ByVal nMode As meDelMode) As Boolean
         'カーソルポジションがMAXで居れば何もしない"
         Try
-            Dim len As String
+            Dim strText As String
             Dim nCursor As Integer
             Dim nSelPosition As Integer
             Dim nSelEndPosition As Integer
@@ -959,19 +959,19 @@ Public Class RWNumber
                 If Me.SelectionStart = MyBase.TextLength Then
                     Exit Function
                 End If
-                len = MyBase.Text
+                strText = MyBase.Text
                 nCursor = nSelPosition
                 ' A separator or point under the caret is skipped and the character after it is
                 ' deleted. For example, "1,234" with the caret before the comma loses the 2 and is
                 ' reparsed to 134.
-                If len(nCursor) = Me.m_CONSTsCurency Or len(nCursor) = Me.m_CONSTsPriod Then
+                If strText(nCursor) = Me.m_CONSTsCurency Or strText(nCursor) = Me.m_CONSTsPriod Then
                     nCursor = nCursor + 1
                     If nCursor > nSelEndPosition Then
                         Exit Function
                     End If
                 End If
-                len = len.Remove(nCursor, 1)
-                Me.EditText = len
+                strText = strText.Remove(nCursor, 1)
+                Me.EditText = strText
             ElseIf nMode = meDelMode.BackSpace Then
                 If Me.SelectionStart = 0 Then
                     Exit Function
@@ -980,33 +980,33 @@ Public Class RWNumber
                 If nCursor < 0 Then
                     nCursor = 0
                 End If
-                len = MyBase.Text
+                strText = MyBase.Text
                 ' BackSpace likewise steps over a separator or point before the caret. For
                 ' example, "1,234" with the caret after the comma loses the 1.
-                If len(nCursor) = Me.m_CONSTsCurency Or len(nCursor) = Me.m_CONSTsPriod Then
+                If strText(nCursor) = Me.m_CONSTsCurency Or strText(nCursor) = Me.m_CONSTsPriod Then
                     nCursor = nCursor - 1
                     If nCursor < 0 Then
                         Exit Function
                     End If
                 End If
-                len = len.Remove(nCursor, 1)
-                Me.EditText = len
+                strText = strText.Remove(nCursor, 1)
+                Me.EditText = strText
             ElseIf nMode = meDelMode.ShiftDelete Then
                 nSelPosition = Me.SelectionStart - 1
                 If nSelPosition < 0 Then
                     Exit Function
                 End If
-                len = MyBase.Text
+                strText = MyBase.Text
                 ' Shift+Delete removes the character before the caret, stepping over a comma but
                 ' not a point.
-                If len(nSelPosition) = Me.m_CONSTsCurency Then
+                If strText(nSelPosition) = Me.m_CONSTsCurency Then
                     nSelPosition = nSelPosition - 1
                     If nSelPosition < 0 Then
                         Exit Function
                     End If
                 End If
-                len = len.Remove(nSelPosition, 1)
-                Me.EditText = len
+                strText = strText.Remove(nSelPosition, 1)
+                Me.EditText = strText
                 Me.SelectionStart = nSelPosition
             ElseIf nMode = meDelMode.ShiftBackSpace Then
             ElseIf nMode = meDelMode.SelText Then
@@ -1016,8 +1016,8 @@ Public Class RWNumber
             End If
             ' Every mode ends by reparsing the text through Value, so it is reformatted and
             ' range-checked. Empty text becomes 0.
-            len = Me.getDecimalValue(MyBase.Text).ToString
-            Me.Value = len
+            strText = Me.getDecimalValue(MyBase.Text).ToString
+            Me.Value = strText
             If nMode = meDelMode.Delete Then
             ElseIf nMode = meDelMode.BackSpace Then
                 ' The caret moves left by the number of characters the reformat removed. For
@@ -1137,20 +1137,20 @@ Public Class RWNumber
                 bIsColorRed = True
             End If
             '文字列の色を変更する"
-            Me.changeTextColro(MyBase.Text, bIsColorRed)
+            Me.changeTextColor(MyBase.Text, bIsColorRed)
         Catch ex As Exception
             ' On failure the text and colour are reset before the exception goes on to callers
             ' such as the Value setter and OnLeave, which catch it.
             Me.EditText = ""
             MyBase.Text = Me.m_Text
-            Me.changeTextColro("")
+            Me.changeTextColor("")
             Throw ex
         End Try
     End Sub
 
     '文字の色を変更
 
-    Private Sub changeTextColro(ByVal strValue As String, Optional ByVal bIsColorRed As Boolean = False)
+    Private Sub changeTextColor(ByVal strValue As String, Optional ByVal bIsColorRed As Boolean = False)
         Try
             ' Any minus anywhere in the string selects NegativeColor; otherwise the normal
             ' ForeColor is restored.
@@ -1191,7 +1191,7 @@ Public Class RWNumber
                     Exit Function
                 End If
                 Me.EditText = strInputText
-                Me.changeTextColro(MyBase.Text)
+                Me.changeTextColor(MyBase.Text)
                 Exit Function
             End If
             If KeyChar = Me.m_CONSTsPriod Then
@@ -1255,15 +1255,15 @@ Public Class RWNumber
             
             ' nDecPoint is the 1-based position of "." in Format. For "###.##" it is 4, allowing 3
             ' characters before the point and 6 - 4 = 2 after it.
-            Dim nNumberThanMaxLength As Integer = nDecPoint - 1
-            Dim nDecimalThanLength As Integer = Me.m_CustomFormat.Length - nDecPoint
+            Dim nMaxNumberLength As Integer = nDecPoint - 1
+            Dim nMaxDecimalLength As Integer = Me.m_CustomFormat.Length - nDecPoint
             If InStr(strInputText, Me.m_CONSTsPriod) > 0 Then
                 Dim checkArr() As String = Split(strInputText, Me.m_CONSTsPriod)
-                If checkArr(0).Length > nNumberThanMaxLength Or checkArr(1).Length > nDecimalThanLength Then
+                If checkArr(0).Length > nMaxNumberLength Or checkArr(1).Length > nMaxDecimalLength Then
                     Exit Function
                 End If
             Else
-                If strInputText.Length > nNumberThanMaxLength Then
+                If strInputText.Length > nMaxNumberLength Then
                     Exit Function
                 End If
             End If
@@ -1316,14 +1316,14 @@ Public Class RWNumber
         Dim strPaste As String = iData.GetData(DataFormats.Text)
         Dim strInputText As String = ""
         Dim hasError As Boolean = False
-        Dim nSelecctionStart As Integer
+        Dim nSelectionStart As Integer
 
-        Dim nSelecctionPosition As Integer
+        Dim nSelectionPosition As Integer
 
         'スタートポイントを取得"
         Try
-            nSelecctionStart = Me.SelectionStart
-            nSelecctionPosition = nSelecctionStart
+            nSelectionStart = Me.SelectionStart
+            nSelectionPosition = nSelectionStart
 
             ' In VB a string compared with = Nothing also equals "", so an empty clipboard text
             ' ends here too.
@@ -1338,13 +1338,13 @@ Public Class RWNumber
             If strEditText Is Nothing Then
                 strEditText = ""
             End If
-            nSelecctionPosition = nSelecctionStart
+            nSelectionPosition = nSelectionStart
             Dim i As Integer
             For i = 0 To Math.Max(strPaste.Length - 1, 0) 'ペーストされた文字が数字かを確認"
                 ' Only digits are taken, so "1,234" pastes as 1234 and any minus or point on the
                 ' clipboard is dropped.
                 If Char.IsDigit(strPaste(i)) Then
-                    strEditText = strEditText.Insert(nSelecctionPosition, strPaste(i))
+                    strEditText = strEditText.Insert(nSelectionPosition, strPaste(i))
                     strInputText = strEditText.Replace(Me.m_CONSTsCurency, "")
                     ' Each inserted digit is checked with commas removed. The first digit that
                     ' would break the range or length ends the paste without changing the display.
@@ -1352,14 +1352,14 @@ Public Class RWNumber
                     If hasError Then
                         Exit Sub
                     End If
-                    nSelecctionPosition = nSelecctionPosition + 1
+                    nSelectionPosition = nSelectionPosition + 1
                 End If
             Next
 
             Me.Value = Decimal.Parse(strInputText).ToString
-            Me.changeTextColro(MyBase.Text)
+            Me.changeTextColor(MyBase.Text)
             'select Textを確定"
-            Me.SelectionStart = nSelecctionStart + i
+            Me.SelectionStart = nSelectionStart + i
         Catch ex As Exception
             Throw ex
         End Try
@@ -1368,7 +1368,7 @@ Public Class RWNumber
 
     '選択されているセグメントを削除し選択を解除する"
     Protected Function DeleteSelTxt(ByRef strText As String) As String
-        Dim nSelecctionStart As Integer
+        Dim nSelectionStart As Integer
         Dim strSel As String = ""
         Dim nCurrentPosition As Integer
         Dim strInputText As String = ""
@@ -1383,13 +1383,13 @@ Public Class RWNumber
                 Exit Function
             End If
             'スタートポイントを取得"
-            nSelecctionStart = Me.SelectionStart
+            nSelectionStart = Me.SelectionStart
 
             '選択されている間remove"
             For nCurrentPosition = 0 To MyBase.SelectionLength - 1
                 'セグメント保持"
-                strSel = strSel & strInputText(nSelecctionStart)
-                strInputText = strInputText.Remove(nSelecctionStart, 1)
+                strSel = strSel & strInputText(nSelectionStart)
+                strInputText = strInputText.Remove(nSelectionStart, 1)
             Next
             strText = strInputText
             DeleteSelTxt = strSel
@@ -1451,7 +1451,7 @@ Public Class RWNumber
     '引き渡された数字を書式に沿った文字列に変換して返す
     Private Function getFormatString(ByVal nDecimal As Decimal, ByVal strFormat As String) As String
         Dim strFormatValue As String = ""
-        Dim strPosNegiveValue As String = ""
+        Dim strNegativeSign As String = ""
         Dim nDecimalPlace As Integer
         Dim nIntPlace As Integer
         Dim ArrDecimal() As String
@@ -1471,7 +1471,7 @@ Public Class RWNumber
 
                 If InStr(LTrim(strFormatValue), Me.m_CONSTsMinusSign) > 0 Then
                     strFormatValue = Replace(strFormatValue, Me.m_CONSTsMinusSign, "")
-                    strPosNegiveValue = CStr(Me.m_CONSTsMinusSign)
+                    strNegativeSign = CStr(Me.m_CONSTsMinusSign)
                 End If
 
                 ' Digits beyond the counts derived from Format are cut off, not rounded, before
@@ -1505,7 +1505,7 @@ Public Class RWNumber
                     End If
                 End If
 
-                strFormatValue = strPosNegiveValue & strFormatValue
+                strFormatValue = strNegativeSign & strFormatValue
                 If InStr(m_CustomFormat, Me.m_CONSTsPriod) > 0 Then
                     strFormatValue = Strings.Format(Decimal.Parse(strFormatValue), strFormat)
                 Else
@@ -1583,7 +1583,7 @@ Public Class RWNumber
     End Sub
 
     '引き渡された書式のフォーマットをチェックする
-    Private Function FomatCheck(ByVal strValue As String) As String
+    Private Function FormatCheck(ByVal strValue As String) As String
         Dim bIsCheckError As Boolean = False
         Dim strMsg As String
         Dim strFormatValue As String = ""
@@ -1591,7 +1591,7 @@ Public Class RWNumber
         ' The format is returned unchanged when every character is one of m_TextMaskArr, otherwise
         ' "". Nothing comes back as Nothing and "" as "", which is why the Format setter also
         ' tests Value <> "".
-        FomatCheck = strValue
+        FormatCheck = strValue
         Try
             If strValue Is Nothing Then
                 Exit Function
@@ -1606,7 +1606,7 @@ Public Class RWNumber
                     End If
                 Next
                 If bIsCheckError Then
-                    FomatCheck = ""
+                    FormatCheck = ""
                 End If
             Next
         Catch ex As Exception

@@ -103,8 +103,6 @@ Public Class RWNumber
     Private Sub InitClass()
         'クラスの初期化
         'コンテキストメニュー設定
-        Dim bIsDesignMode As Boolean = False
-        bIsDesignMode = Me.DesignMode
         ' The input method is turned off so keys reach OnKeyPress as single characters.
         Me.ImeMode = System.Windows.Forms.ImeMode.Disable
         'プロパティ初期化
@@ -115,7 +113,6 @@ Public Class RWNumber
         m_IsMouseTextFocus = False
         Me.m_ContextMenu = New ContextMenuStrip
         'セパレータ生成
-        Dim AddContextSep1 As ToolStripSeparator = New ToolStripSeparator
         Dim AddContextSep2 As ToolStripSeparator = New ToolStripSeparator
         Me.ContextMenuStrip = Me.m_ContextMenu
         ' Mono's TextBox has a ContextMenu of its own, which it would show ahead of this one.
@@ -682,7 +679,6 @@ Public Class RWNumber
 
     Protected Overrides Sub OnKeyPress(ByVal e As System.Windows.Forms.KeyPressEventArgs)
         '入力可能文字
-        Dim bIsEditNegative As Boolean = False 'マイナスのフラグであればTrue
         ' At design time keys are ignored entirely, before the base handler runs.
         If Me.DesignMode = True Then
             Exit Sub
@@ -716,7 +712,6 @@ Public Class RWNumber
                 Exit Sub
             End If
 
-            Dim nCurrentPosition As Integer = MyBase.SelectionStart
             ' StrConv with vbNarrow turns full-width characters into half-width ones, so
             ' full-width digits, minus and period are accepted and compared as "0"-"9", "-" and
             ' ".".
@@ -728,7 +723,6 @@ Public Class RWNumber
                     Me.EditText = ""
                 End If
                 Me.m_Text = MyBase.Text
-                Dim strEditText As String = Me.EditText
                 Dim bIsCannotInputError As Boolean = False
                 Dim nDecPosition As Integer = InStr(Me.m_CustomFormat, Me.m_CONSTsPriod)
                 If strKeypressChar = Me.m_CONSTsPriod And nDecPosition < 0 Then
@@ -781,7 +775,7 @@ Public Class RWNumber
                     Else
                         '文字列にそのまま現在のカーソル位置（選択位置）にキーをインサートする
                         strInputText = Me.m_Text
-                        strInputText = strInputText.Insert(nSelPosition, strKeypressChar).ToCharArray
+                        strInputText = strInputText.Insert(nSelPosition, strKeypressChar)
                     End If
 
                     If bIsCannotInputError = False Then
@@ -799,15 +793,10 @@ Public Class RWNumber
                     End If
                     'マイナスが入力された場合は文字色を変更
                     If strKeypressChar = Me.m_CONSTsMinusSign Then
-                        Me.changeTextColor((Me.Text))
-                    End If
-                    nCurrentPosition = nCurrentPosition + 1 '選択位置を一つ右へ移動"
-                    If nCurrentPosition > MyBase.TextLength Then
-                        nCurrentPosition = MyBase.TextLength '入力文字の末尾"
+                        Me.changeTextColor(Me.Text)
                     End If
                     ' After an integer-format key, the caret always ends at the end of the text.
-                    nCurrentPosition = MyBase.TextLength '入力文字の末尾"
-                    SelectionStart = nCurrentPosition  '選択を有効にする"
+                    SelectionStart = MyBase.TextLength '入力文字の末尾"
                 End If
 
                 Me.changeTextColor(Me.EditText) '文字色を変更"
@@ -1170,7 +1159,6 @@ Public Class RWNumber
         Dim nOldSelPosition As Integer = Me.SelectionStart
         Dim bIsErrorInput As Boolean = False 'インプット際チェック判定'
         Dim bIsMinus As Boolean = False
-        Dim bIsAddChar As Boolean = False '文字を追加したフラグ
         Dim strInputText As String = MyBase.Text
         Try
             ' The minus key toggles the sign: it removes every minus present, or prepends one if
@@ -1471,7 +1459,7 @@ Public Class RWNumber
 
                 If InStr(LTrim(strFormatValue), Me.m_CONSTsMinusSign) > 0 Then
                     strFormatValue = Replace(strFormatValue, Me.m_CONSTsMinusSign, "")
-                    strNegativeSign = CStr(Me.m_CONSTsMinusSign)
+                    strNegativeSign = Me.m_CONSTsMinusSign
                 End If
 
                 ' Digits beyond the counts derived from Format are cut off, not rounded, before
@@ -1506,11 +1494,7 @@ Public Class RWNumber
                 End If
 
                 strFormatValue = strNegativeSign & strFormatValue
-                If InStr(m_CustomFormat, Me.m_CONSTsPriod) > 0 Then
-                    strFormatValue = Strings.Format(Decimal.Parse(strFormatValue), strFormat)
-                Else
-                    strFormatValue = Strings.Format(Decimal.Parse(strFormatValue), strFormat)
-                End If
+                strFormatValue = Strings.Format(Decimal.Parse(strFormatValue), strFormat)
             End If
             getFormatString = strFormatValue
         Catch ex As Exception
@@ -1585,9 +1569,6 @@ Public Class RWNumber
     '引き渡された書式のフォーマットをチェックする
     Private Function FormatCheck(ByVal strValue As String) As String
         Dim bIsCheckError As Boolean = False
-        Dim strMsg As String
-        Dim strFormatValue As String = ""
-        Dim mseg As String
         ' The format is returned unchanged when every character is one of m_TextMaskArr, otherwise
         ' "". Nothing comes back as Nothing and "" as "", which is why the Format setter also
         ' tests Value <> "".
@@ -1596,12 +1577,10 @@ Public Class RWNumber
             If strValue Is Nothing Then
                 Exit Function
             End If
-            strFormatValue = strValue
             For Each c As String In strValue
                 bIsCheckError = True
                 For Each n As String In Me.m_TextMaskArr
-                    strFormatValue = n
-                    If c = strFormatValue Then '定数m_TextMaskArrかどうかチェックを行う"
+                    If c = n Then '定数m_TextMaskArrかどうかチェックを行う"
                         bIsCheckError = False
                     End If
                 Next

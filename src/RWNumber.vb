@@ -117,6 +117,9 @@ Public Class RWNumber
         Me.ContextMenuStrip = Me.m_ContextMenu
         ' Mono's TextBox has a ContextMenu of its own, which it would show ahead of this one.
         Me.ContextMenu = Nothing
+        ' The item order here fixes the indexes used through meMenu: Cut 0, Copy 1, Paste 2,
+        ' Delete 3, separator 4, Select All 5. If an item is added or moved, the Opening handler
+        ' enables the wrong entries.
         With Me.m_ContextMenu.Items
             .Clear()
             .Add(m_CONSTsCut)
@@ -626,10 +629,10 @@ Public Class RWNumber
             '数値書式で小数点を含む場合
             If strFormatValue.Length <> 0 And Me.m_nNumberPlace <> 0 And Me.m_nDecimalPlace <> 0 Then
                 '書式で小数点の入力が無い場合テキストに小数点を表示
-                If Mid(strFormatValue, 1, 1) = "." Then
+                If Mid(strFormatValue, 1, 1) = Me.m_CONSTsPriod Then
                     ' Strings.Format with "#" can drop the leading zero, giving ".5" for 0.5; this
                     ' restores "0.5".
-                    strFormatValue = "0" & strFormatValue
+                    strFormatValue = Me.m_CONSTsZero & strFormatValue
                 End If
                 '書式で小数点の入力が無い場合テキストに小数点を表示マイナス記号があった場合「0」を挿入する
                 If Mid(strFormatValue, 1, 2) = "-." Then
@@ -642,7 +645,7 @@ Public Class RWNumber
             End If
 
             'マイナス記号だけの場合はそのまま値としてセット"
-            If strFormatValue.Length = 0 And Me.m_Text = "-" Then
+            If strFormatValue.Length = 0 And Me.m_Text = Me.m_CONSTsMinusSign Then
                 ' A lone "-" parses to zero, which a "#" format shows as "". The minus is kept on
                 ' screen and coloured as negative.
                 strFormatValue = Me.m_Text
@@ -1117,12 +1120,12 @@ Public Class RWNumber
 
             ' A lone "-" parses to zero. When negatives are allowed it is shown as "-0" (or
             ' "-0.0"), so the typed sign is not lost.
-            If (MyBase.Text = "0" Or MyBase.Text = "0.0") And Me.m_Text = "-" AndAlso Me.MinValue < 0 Then
-                MyBase.Text = "-" & MyBase.Text
+            If (MyBase.Text = "0" Or MyBase.Text = "0.0") And Me.m_Text = Me.m_CONSTsMinusSign AndAlso Me.MinValue < 0 Then
+                MyBase.Text = Me.m_CONSTsMinusSign & MyBase.Text
             End If
 
             '0のみでマイナス記号が入力されている場合"
-            If MyBase.Text = "0" And m_Text = "-" Then
+            If MyBase.Text = "0" And m_Text = Me.m_CONSTsMinusSign Then
                 bIsColorRed = True
             End If
             '文字列の色を変更する"
@@ -1197,9 +1200,6 @@ Public Class RWNumber
                 End Try
                 If strInputText.Length = 0 Then
                     bIsErrorInput = True
-                    ' The item order here fixes the indexes used through meMenu: Cut 0, Copy 1,
-                    ' Paste 2, Delete 3, separator 4, Select All 5. If an item is added or moved,
-                    ' the Opening handler enables the wrong entries.
                     Exit Function
                 End If
                 Dim strCheckValue As String = Replace(strInputText, Me.m_CONSTsMinusSign, "")

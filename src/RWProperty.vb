@@ -8,7 +8,6 @@ Imports System.Exception
 Imports System.Windows.Forms
 Imports System.Drawing
 
-'    +++++++++ Implement #1: Integrating in your component
 <System.ComponentModel.Editor(GetType(RWPropertyUIEditor), GetType(System.Drawing.Design.UITypeEditor))> Public Class RWProperty
     Implements IDisposable
 #Region "System.IDisposable implement"

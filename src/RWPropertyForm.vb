@@ -113,7 +113,6 @@ Friend Class RWPropertyForm
             ' Keeps only the chosen type's pages and also drops its 4th page (and the 3rd for
             ' masks). Any other CntlType keeps all pages except XKeys.
             If m_Value.CntlType = RWProperty.geCntlType.glNumber Then
-                ctromitLoop = 0
                 For ctromitLoop = 1 To 4
                     Me.TabControl.TabPages.RemoveByKey(RWPropertyForm.cstTextTab & ctromitLoop)
                 Next

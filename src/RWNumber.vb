@@ -113,7 +113,7 @@ Public Class RWNumber
         m_IsMouseTextFocus = False
         Me.m_ContextMenu = New ContextMenuStrip
         'セパレータ生成
-        Dim AddContextSep2 As ToolStripSeparator = New ToolStripSeparator
+        Dim AddContextSep As ToolStripSeparator = New ToolStripSeparator
         Me.ContextMenuStrip = Me.m_ContextMenu
         ' Mono's TextBox has a ContextMenu of its own, which it would show ahead of this one.
         Me.ContextMenu = Nothing
@@ -126,7 +126,7 @@ Public Class RWNumber
             .Add(m_CONSTsCopy)
             .Add(m_CONSTsPaste)
             .Add(m_CONSTsDel)
-            .AddRange(New System.Windows.Forms.ToolStripItem() {AddContextSep2})
+            .AddRange(New System.Windows.Forms.ToolStripItem() {AddContextSep})
             .Add(m_CONSTsAllSel)
         End With
         m_objPutValue = Nothing
